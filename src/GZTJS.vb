@@ -515,7 +515,7 @@ Public Class frm_工资条
             strBody = strBody & "</tr>"
 
             strBody = strBody & "</table>"
-            cls_注册.fun正版验证()
+            If cls_注册.fun正版验证() = False Then strBody = strBody & fun广告()
             strBody = strBody & "<BR>"
             strBody = strBody & "<table width='200' border='0'>"
             strBody = strBody & "<tr>"
@@ -543,6 +543,7 @@ Public Class frm_工资条
                     img收入 = Pei_GZ.fun获取工资图("", sz收入标题, sz收入金额)
                     img收入.Save(Application.StartupPath & "\工资条\" & strPicNameY, System.Drawing.Imaging.ImageFormat.Png)
                     Dim att收入 As System.Net.Mail.Attachment = New System.Net.Mail.Attachment(Application.StartupPath & "\工资条\" & strPicNameY)
+                    att收入.ContentId = strPicNameY
                     objMail.Attachments.Add(att收入)
                     strBody = strBody & "<img src=""cid:" & att收入.ContentId & """>"
                 End If
@@ -569,6 +570,7 @@ Public Class frm_工资条
                     img扣款 = Pei_GZ.fun获取工资图("", sz扣款标题, sz扣款金额)
                     img扣款.Save(Application.StartupPath & "\工资条\" & strPicNameK, System.Drawing.Imaging.ImageFormat.Png)
                     Dim att扣款 As System.Net.Mail.Attachment = New System.Net.Mail.Attachment(Application.StartupPath & "\工资条\" & strPicNameK)
+                    att扣款.ContentId = strPicNameK
                     objMail.Attachments.Add(att扣款)
                     strBody = strBody & "<img src=""cid:" & att扣款.ContentId & """>"
                 End If
@@ -668,7 +670,7 @@ Public Class frm_工资条
                 Next
             Else
                 For i = str开始列 - 1 To str结束列 - 1
-                    If sz工资条(i) <> "" Then
+                    If sz工资条(i + 1) <> "" Then
                         str短信文本 = str短信文本 & sz标题数组(i) & ":" & sz工资条(i + 1)
                     End If
                 Next
@@ -901,7 +903,7 @@ Public Class frm_工资条
     End Sub
 
     Private Sub 购买正版ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 购买正版ToolStripMenuItem.Click
-
+        System.Diagnostics.Process.Start("iexplore.exe", "http://shop.example/item.htm?id=1000001")
     End Sub
 
     Private Sub tsb_注册_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsb_注册.Click

@@ -144,7 +144,7 @@ Public Class cls_CopyRight
 
     End Function
 
-    Private Function GetMachineInfo() As String
+    Public Function GetMachineInfo() As String
         Dim objItem As Object
         Dim strMachineInfo As String = ""
         Dim hd As Double = 0
@@ -172,7 +172,7 @@ Public Class cls_CopyRight
         End If
         Dim str验证起始日期 As String = Replace(Split(str验证字符串, "~StartDate^")(1), "-", "")
         Dim str验证结束日期 As String = Replace(Split(str验证字符串, "~EndDate^")(1), "-", "")
-        str验证日期 = CStr(Year(CDate(str验证日期))) + Right("0" & CStr(Month(CDate(str验证日期))), 2) + Right("0" & CStr(Day(CDate(str验证日期))), 2)
+        str验证日期 = CStr(Year(CDate(str验证日期))) + Right("0" & CStr(Month(CDate(str验证日期))), 2) + Right("0" & CStr(Microsoft.VisualBasic.DateAndTime.Day(CDate(str验证日期))), 2)
         If Not (str验证日期 >= str验证起始日期 And str验证日期 <= str验证结束日期) Then
             str验证结果信息 = str验证结果信息 & "日期超出授权范围！" & vbCrLf
             Return False

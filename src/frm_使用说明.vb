@@ -1,0 +1,3 @@
+Public Class frm_使用说明
+
+End Class

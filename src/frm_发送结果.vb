@@ -1,0 +1,3 @@
+Public Class frm_发送结果
+
+End Class
