@@ -541,7 +541,10 @@ Public Class frm_工资条
 
 
                     img收入 = Pei_GZ.fun获取工资图("", sz收入标题, sz收入金额)
-                    img收入.Save(Application.StartupPath & "\工资条\" & strPicNameY, System.Drawing.Imaging.ImageFormat.Png)
+                    '经文件流保存：Mono的图像库直接写文件时不认反斜杠路径
+                    Using stream As New IO.FileStream(Application.StartupPath & "\工资条\" & strPicNameY, IO.FileMode.Create)
+                        img收入.Save(stream, System.Drawing.Imaging.ImageFormat.Png)
+                    End Using
                     Dim att收入 As System.Net.Mail.Attachment = New System.Net.Mail.Attachment(Application.StartupPath & "\工资条\" & strPicNameY)
                     att收入.ContentId = strPicNameY
                     objMail.Attachments.Add(att收入)
@@ -568,7 +571,9 @@ Public Class frm_工资条
                     Dim img扣款 As Image
 
                     img扣款 = Pei_GZ.fun获取工资图("", sz扣款标题, sz扣款金额)
-                    img扣款.Save(Application.StartupPath & "\工资条\" & strPicNameK, System.Drawing.Imaging.ImageFormat.Png)
+                    Using stream As New IO.FileStream(Application.StartupPath & "\工资条\" & strPicNameK, IO.FileMode.Create)
+                        img扣款.Save(stream, System.Drawing.Imaging.ImageFormat.Png)
+                    End Using
                     Dim att扣款 As System.Net.Mail.Attachment = New System.Net.Mail.Attachment(Application.StartupPath & "\工资条\" & strPicNameK)
                     att扣款.ContentId = strPicNameK
                     objMail.Attachments.Add(att扣款)

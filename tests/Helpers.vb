@@ -40,10 +40,10 @@ Public Module Helpers
         写表格(路径("邮件地址本.xls"), New String()() {New String() {"邮件地址本"}, New String() {"姓名", "邮箱", "手机号"}}.Concat(人).ToArray())
     End Sub
 
-    ' A payroll sheet: its date at (2, 10), headings in row 3, a person a row from row 4.
+    ' A payroll sheet: its title, its date at (2, 10), headings in row 3, a person a row from row 4.
     Public Function 写工资表(ByVal ParamArray 人()() As String) As String
         Dim 文件 As String = 路径("工资表.xls")
-        写表格(文件, New String()() {Nothing, New String() {"", "", "", "", "", "", "", "", "", "2026年11月"}, New String() {"姓名", "基本工资", "奖金", "扣款"}}.Concat(人).ToArray())
+        写表格(文件, New String()() {New String() {"工资表"}, New String() {"", "", "", "", "", "", "", "", "", "2026年11月"}, New String() {"姓名", "基本工资", "奖金", "社保", "个税"}}.Concat(人).ToArray())
         Return 文件
     End Function
 
@@ -55,8 +55,8 @@ Public Module Helpers
             str = str & "~" & 改动(i) & "^" & 改动(i + 1) & "~" & 改动(i) & "^"
         Next
         str = str & "~SMTPServer^localhost~SMTPServer^~chk^0~chk^~SMTPUser^payroll@mail.example~SMTPUser^" &
-            "~DWMC^示例单位~DWMC^~KSH^3~KSH^~XML^1~XML^~开始列^2~开始列^~结束列^4~结束列^" &
-            "~收入列^2;3~收入列^~扣款列^4;~扣款列^~mobileAd^" & 短信网关.地址 & "~mobileAd^"
+            "~DWMC^示例单位~DWMC^~KSH^3~KSH^~XML^1~XML^~开始列^2~开始列^~结束列^5~结束列^" &
+            "~收入列^2;3~收入列^~扣款列^4;5~扣款列^~mobileAd^" & 短信网关.地址 & "~mobileAd^"
         Call New cls_CopyRight().WriteFile(路径("System.ini"), str)
     End Sub
 
