@@ -86,12 +86,15 @@ Public Module Helpers
 
     ' Answers the next ShowDialog of dialog with 文件 (several as "a" "b") and 打开.
     Public Sub 选择文件(ByVal dialog As FileDialog, ByVal 文件 As String)
+        ' Mono's dialog can deadlock while it draws thumbnails of pictures: it opens in this folder.
+        dialog.InitialDirectory = 目录
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
+                                   Dim field = Function(type As Type, name As String) type.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
+                                   If Not CType(field(GetType(CommonDialog), "form"), Form).Visible Then Return
                                    timer.Dispose()
-                                   Dim field = Function(name As String) GetType(FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
-                                   CType(field("fileNameComboBox"), Control).Text = 文件
-                                   CType(field("openSaveButton"), Button).PerformClick()
+                                   CType(field(GetType(FileDialog), "fileNameComboBox"), Control).Text = 文件
+                                   CType(field(GetType(FileDialog), "openSaveButton"), Button).PerformClick()
                                End Sub
         timer.Start()
     End Sub
