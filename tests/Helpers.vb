@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports System.Text.RegularExpressions
-
 ' What the tests share: the program's folder, its data files, the dialogs they answer, and the
 ' SMTP server and SMS gateway they listen as.
 Public Module Helpers

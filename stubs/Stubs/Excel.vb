@@ -1,8 +1,6 @@
 ' Stand-in for Microsoft Excel's COM interop (Microsoft.Office.Interop.Excel): Excel is a host
 ' program and there is no COM here. Only the members that GZTJS.vb calls; the .xls files are read
 ' and written for real through NPOI.
-Imports NPOI.SS.UserModel
-
 Namespace Microsoft.Office.Interop.Excel
 
     Public Class Application
