@@ -38,7 +38,7 @@ Public Class PayslipTests
         Assert.Contains("<th scope='col'>基本工资</th><th scope='col'>奖金</th><th scope='col'>社保</th><th scope='col'>个税</th></tr><td class='alt'>1,234.50&nbsp;</td>", mail)
         Assert.Contains("本版本是试用版", mail)
         ' both charts inline, then the filled 工资条.xls
-        Assert.Equal(2, Text.RegularExpressions.Regex.Matches(mail, "<img src=""cid:([^""]+)"">").Cast(Of Text.RegularExpressions.Match).Count(Function(m) mail.Contains("content-ID: <" & m.Groups(1).Value & ">" & vbLf & "content-type: image/png")))
+        Assert.Equal(2, Regex.Matches(mail, "<img src=""cid:([^""]+)"">").Cast(Of Match).Count(Function(m) mail.Contains("content-ID: <" & m.Groups(1).Value & ">" & vbLf & "content-type: image/png")))
         Assert.Contains("content-type: application/excel", mail)
         Dim 附件 As New Microsoft.Office.Interop.Excel.Application
         Dim sheet = 附件.Workbooks.Open(路径("工资条.xls")).Worksheets.Item(1)
