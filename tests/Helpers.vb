@@ -57,9 +57,10 @@ Public Module Helpers
         Call New cls_CopyRight().WriteFile(路径("System.ini"), str)
     End Sub
 
+    ' Empties 日志\; gives what is logged from then on.
     Public Function 新日志() As Func(Of String())
-        Dim 之前 = If(IO.Directory.Exists(路径("日志")), IO.Directory.GetFiles(路径("日志")), {})
-        Return Function() IO.Directory.GetFiles(路径("日志")).Except(之前).ToArray()
+        If IO.Directory.Exists(路径("日志")) Then IO.Directory.Delete(路径("日志"), True)
+        Return Function() IO.Directory.GetFiles(路径("日志"))
     End Function
 
     ' Runs action, closing each message box it opens; gives their texts.
