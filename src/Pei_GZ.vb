@@ -3,10 +3,8 @@ Module Pei_GZ
     Public Function fun获取工资图(ByVal str标题 As String, ByVal sz标题() As String, ByVal sz金额() As String) As Image
         Dim img As New Bitmap(400, Math.Max(220, 40 + 20 * sz标题.Length))
         Dim sz颜色() As Color = {Color.SteelBlue, Color.Orange, Color.SeaGreen, Color.IndianRed, Color.MediumPurple, Color.Goldenrod, Color.Teal, Color.HotPink}
-        Dim dbl合计 As Double = 0
-        For i As Integer = 0 To sz金额.Length - 1
-            dbl合计 = dbl合计 + Math.Abs(Val(Replace(sz金额(i), ",", "")))
-        Next
+        Dim dbl金额() As Double = sz金额.Select(Function(s) Math.Abs(Val(Replace(s, ",", "")))).ToArray()
+        Dim dbl合计 As Double = dbl金额.Sum()
         Using g As Graphics = Graphics.FromImage(img), font As New Font(FontFamily.GenericSansSerif, 9)
             g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
             g.Clear(Color.White)
@@ -15,7 +13,7 @@ Module Pei_GZ
             For i As Integer = 0 To sz标题.Length - 1
                 Using brush As New SolidBrush(sz颜色(i Mod sz颜色.Length))
                     If dbl合计 > 0 Then
-                        Dim sng角度 As Single = CSng(360 * Math.Abs(Val(Replace(sz金额(i), ",", ""))) / dbl合计)
+                        Dim sng角度 As Single = CSng(360 * dbl金额(i) / dbl合计)
                         g.FillPie(brush, 10, 30, 180, 180, sng起始角, sng角度)
                         sng起始角 = sng起始角 + sng角度
                     End If

@@ -97,6 +97,12 @@ Public Module Helpers
         timer.Start()
     End Sub
 
+    ' 指定工资表: chooses 工资表 in the main window's dialog.
+    Public Sub 指定工资表(ByVal f As frm_工资条, ByVal 工资表 As String)
+        选择文件(f.OpenFileDialog1, 工资表)
+        f.btn_读取工资表.PerformClick()
+    End Sub
+
     Public Function 主窗口() As frm_工资条
         Dim f As New frm_工资条
         f.Show()

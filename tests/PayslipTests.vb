@@ -9,8 +9,7 @@ Public Class PayslipTests
 
     ' 指定工资表, then 发送工资条; gives the message boxes.
     Private Function 发送(ByVal f As frm_工资条, ByVal 工资表 As String) As List(Of String)
-        选择文件(f.OpenFileDialog1, 工资表)
-        f.btn_读取工资表.PerformClick()
+        指定工资表(f, 工资表)
         Return 消息(Sub() f.btn_发送工资条.PerformClick())
     End Function
 
@@ -19,8 +18,7 @@ Public Class PayslipTests
         Dim 工资表 = 写工资表({"张三", "1234.5", "200", "50", "10"})
         Using f = 主窗口()
             Assert.False(f.btn_发送工资条.Enabled)
-            选择文件(f.OpenFileDialog1, 工资表)
-            f.btn_读取工资表.PerformClick()
+            指定工资表(f, 工资表)
             Assert.True(f.btn_发送工资条.Enabled)
         End Using
     End Sub

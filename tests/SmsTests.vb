@@ -8,8 +8,7 @@ Public Class SmsTests
 
     ' 指定工资表 and the month, then 发送手机短信; gives the message boxes.
     Private Function 发送(ByVal f As frm_工资条, ByVal 工资表 As String) As List(Of String)
-        选择文件(f.OpenFileDialog1, 工资表)
-        f.btn_读取工资表.PerformClick()
+        指定工资表(f, 工资表)
         f.cmb_月.Text = "11"
         Return 消息(Sub() f.Button2.PerformClick())
     End Function
