@@ -143,30 +143,34 @@ Public Class SMTP服务器
 
     Private Shared Sub 接收()
         Do
-            Using client = listener.AcceptTcpClient(), reader As New IO.StreamReader(client.GetStream()), writer As New IO.StreamWriter(client.GetStream())
-                writer.AutoFlush = True
-                writer.Write("220 localhost" & vbCrLf)
-                Dim 收件人 As String = "", line As String = reader.ReadLine()
-                Do While line IsNot Nothing AndAlso Not line.ToUpper().StartsWith("QUIT")
-                    If line.ToUpper().StartsWith("RCPT") Then 收件人 = 收件人 & line & vbLf
-                    If line.ToUpper() = "DATA" Then
-                        writer.Write("354 go on" & vbCrLf)
-                        Dim sb As New Text.StringBuilder(收件人)
-                        line = reader.ReadLine()
-                        Do While line <> "."
-                            sb.Append(line & vbLf)
+            Try
+                Using client = listener.AcceptTcpClient(), reader As New IO.StreamReader(client.GetStream()), writer As New IO.StreamWriter(client.GetStream())
+                    writer.AutoFlush = True
+                    writer.Write("220 localhost" & vbCrLf)
+                    Dim 收件人 As String = "", line As String = reader.ReadLine()
+                    Do While line IsNot Nothing AndAlso Not line.ToUpper().StartsWith("QUIT")
+                        If line.ToUpper().StartsWith("RCPT") Then 收件人 = 收件人 & line & vbLf
+                        If line.ToUpper() = "DATA" Then
+                            writer.Write("354 go on" & vbCrLf)
+                            Dim sb As New Text.StringBuilder(收件人)
                             line = reader.ReadLine()
-                        Loop
-                        SyncLock 邮件
-                            邮件.Add(Regex.Replace(sb.ToString(), "(?im)^content-transfer-encoding: base64\n(?:.+\n)*\n((?:[A-Za-z0-9+/=]+\n)+)",
-                                                 Function(m) m.Value & Text.Encoding.UTF8.GetString(Convert.FromBase64String(m.Groups(1).Value)) & vbLf))
-                        End SyncLock
-                    End If
-                    writer.Write("250 ok" & vbCrLf)
-                    line = reader.ReadLine()
-                Loop
-                writer.Write("221 bye" & vbCrLf)
-            End Using
+                            Do While line <> "."
+                                sb.Append(line & vbLf)
+                                line = reader.ReadLine()
+                                If line Is Nothing Then Throw New IO.EndOfStreamException ' the client hung up within a mail
+                            Loop
+                            SyncLock 邮件
+                                邮件.Add(Regex.Replace(sb.ToString(), "(?im)^content-transfer-encoding: base64\n(?:.+\n)*\n((?:[A-Za-z0-9+/=]+\n)+)",
+                                                     Function(m) m.Value & Text.Encoding.UTF8.GetString(Convert.FromBase64String(m.Groups(1).Value)) & vbLf))
+                            End SyncLock
+                        End If
+                        writer.Write("250 ok" & vbCrLf)
+                        line = reader.ReadLine()
+                    Loop
+                    writer.Write("221 bye" & vbCrLf)
+                End Using
+            Catch ex As IO.IOException
+            End Try
         Loop
     End Sub
 End Class
