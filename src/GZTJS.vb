@@ -88,12 +88,16 @@ Public Class frm_工资条
             str其他文本信息 = Split(str系统参数 & "~其他文本信息^", "~其他文本信息^")(1)
             str其他附件 = Split(str系统参数 & "~其他附件^", "~其他附件^")(1)
 
-            If InStr(str收入列, ";") > 0 Then
+            If str收入列 <> "" Then
                 sz收入列 = Split(str收入列, ";")
+            Else
+                Erase sz收入列
             End If
 
-            If InStr(str扣款列, ";") > 0 Then
+            If str扣款列 <> "" Then
                 sz扣款列 = Split(str扣款列, ";")
+            Else
+                Erase sz扣款列
             End If
 
 

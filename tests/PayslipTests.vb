@@ -67,6 +67,15 @@ Public Class PayslipTests
     End Sub
 
     <Fact>
+    Public Sub 发送工资条_单独一个收入列也有图表()
+        写设置("FJ", "1", "收入列", "2")
+        Using f = 主窗口()
+            发送(f, 写工资表({"李四", "3000", "0", "20", "5"}))
+        End Using
+        Assert.Equal(2, Regex.Matches(Assert.Single(SMTP服务器.给("li@example.com")), "<img src=""cid:").Count)
+    End Sub
+
+    <Fact>
     Public Sub 停止发送_在下一行之前停下()
         Using f = 主窗口()
             AddHandler f.Label1.TextChanged, Sub() If f.Label1.Text.StartsWith("正在发送") Then f.btn_停止发送.PerformClick()
