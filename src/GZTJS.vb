@@ -670,7 +670,7 @@ Public Class frm_工资条
         Try
             str短信文本 = "尊敬的" & sz工资条(strXML) & "您" & cmb_月.Text & "月工资条："
             Dim i As Integer
-            If str结束列 = 0 Then str结束列 = UBound(sz标题数组) - 1
+            If str结束列 = 0 Then str结束列 = UBound(sz标题数组)
             If UBound(sz标题数组) > UBound(sz工资条) - 1 Then
                 For i = str开始列 - 1 To str结束列 - 1
                     If sz工资条(i) = "" Then

@@ -35,4 +35,15 @@ Public Class SmsTests
         End Using
         Assert.Equal("尊敬的李四您11月工资条：基本工资:3000社保:20个税:5【示例单位】", Assert.Single(短信网关.短信)("content"))
     End Sub
+
+    ' 结束列 0: up to the sheet's last column, the 10th (where the date is).
+    <Fact>
+    Public Sub 发送手机短信_结束列为0时发到最后一列()
+        写设置("结束列", "0")
+        写表格(路径("工资表.xls"), {"工资表"}, {"", "", "", "", "", "", "", "", "", "2026年11月"}, {"姓名", "基本工资", "", "", "", "", "", "", "", "实发"}, {"李四", "3000", "", "", "", "", "", "", "", "2975"})
+        Using f = 主窗口()
+            发送(f, 路径("工资表.xls"))
+        End Using
+        Assert.Equal("尊敬的李四您11月工资条：基本工资:3000实发:2975【示例单位】", Assert.Single(短信网关.短信)("content"))
+    End Sub
 End Class
