@@ -415,6 +415,7 @@ Public Class frm_工资条
         '工资条图片文件名
         Dim str图片文件 As String, strPicNameY As String, strPicNameK As String  '收入 扣款
         Dim i As Integer
+        Dim ex内容 As Exception
 
 
         str图片文件 = "工资条.xls"
@@ -458,6 +459,12 @@ Public Class frm_工资条
                 My.Computer.FileSystem.CopyFile(Application.StartupPath & "\工资条.xls", Application.StartupPath & "\工资条\" & str图片文件)
 
             Catch ex As Exception
+                sb发送失败记录.Append("失败：")
+                sb发送失败记录.Append(sz工资条(strXML))
+                sb发送失败记录.Append(ex.Message)
+                sb发送失败记录.Append(Chr(10))
+                sb发送失败记录.Append(Chr(13))
+                Exit Sub
             End Try
         End If
         Dim objMail As System.Net.Mail.MailMessage
@@ -607,7 +614,7 @@ Public Class frm_工资条
 
             objMail.Headers.Add("X-Location", "dalvovik发送系统")
         Catch ex As Exception
-
+            ex内容 = ex
         End Try
 
         Dim objSmtp As System.Net.Mail.SmtpClient
@@ -625,6 +632,7 @@ Public Class frm_工资条
             For ii = 0 To 100
                 Application.DoEvents()
             Next
+            If ex内容 IsNot Nothing Then Throw ex内容
             objSmtp.Send(objMail)
             strStatus = "发送成功！"
 
@@ -1023,6 +1031,7 @@ Public Class frm_工资条
             '标题
             objMail.Subject = str其他标题
             Dim strBody As String = str其他文本信息
+            Dim ex内容 As Exception = Nothing
 
             Try
                 objMail.Body = strBody
@@ -1033,7 +1042,7 @@ Public Class frm_工资条
                     Dim sz其他附件() As String = Split(str其他附件, ";")
                     For j As Integer = 0 To sz其他附件.Length - 1
                         '添加附件
-                        objMail.Attachments.Add(New System.Net.Mail.Attachment(sz其他附件(j)))
+                        If sz其他附件(j) <> "" Then objMail.Attachments.Add(New System.Net.Mail.Attachment(sz其他附件(j)))
                     Next
 
                 End If
@@ -1044,7 +1053,7 @@ Public Class frm_工资条
 
                 objMail.Headers.Add("X-Location", "dalvovik发送系统")
             Catch ex As Exception
-
+                ex内容 = ex
             End Try
 
             Dim objSmtp As System.Net.Mail.SmtpClient
@@ -1062,6 +1071,7 @@ Public Class frm_工资条
                 For ii = 0 To 100
                     Application.DoEvents()
                 Next
+                If ex内容 IsNot Nothing Then Throw ex内容
                 objSmtp.Send(objMail)
                 strStatus = "发送成功！"
             Catch ex As Exception
