@@ -650,6 +650,7 @@ Public Class frm_工资条
             Application.DoEvents()
         Next
         objSmtp = Nothing
+        objMail.Dispose()
 
         Try
             If strPicNameY <> "" Then My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\工资条\" & strPicNameY)
