@@ -742,6 +742,10 @@ Public Class frm_工资条
         str文件 = "发送日志" & Year(Now) & "年" & Month(Now) & "月" & Microsoft.VisualBasic.DateAndTime.Day(Now) & Microsoft.VisualBasic.Right("00000" & 10000 * Rnd(), 4) & ".txt"
         str日志 = sb联系人查询记录.ToString & sb联系人手机号.ToString & sb发送失败记录.ToString
         My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\日志\" & str文件, str日志, True)
+        '记入日志后清空，下次发送只显示、记录那一次的
+        sb联系人查询记录.Remove(0, sb联系人查询记录.Length)
+        sb联系人手机号.Remove(0, sb联系人手机号.Length)
+        sb发送失败记录.Remove(0, sb发送失败记录.Length)
     End Sub
     Private Function fun广告() As String
         fun广告 = "<BR> 全国最专业好用的电子工资条群发软件"
