@@ -459,12 +459,7 @@ Public Class frm_工资条
                 My.Computer.FileSystem.CopyFile(Application.StartupPath & "\工资条.xls", Application.StartupPath & "\工资条\" & str图片文件)
 
             Catch ex As Exception
-                sb发送失败记录.Append("失败：")
-                sb发送失败记录.Append(sz工资条(strXML))
-                sb发送失败记录.Append(ex.Message)
-                sb发送失败记录.Append(Chr(10))
-                sb发送失败记录.Append(Chr(13))
-                Exit Sub
+                ex内容 = ex
             End Try
         End If
         Dim objMail As System.Net.Mail.MailMessage
@@ -614,7 +609,7 @@ Public Class frm_工资条
 
             objMail.Headers.Add("X-Location", "dalvovik发送系统")
         Catch ex As Exception
-            ex内容 = ex
+            If ex内容 Is Nothing Then ex内容 = ex
         End Try
 
         Dim objSmtp As System.Net.Mail.SmtpClient
