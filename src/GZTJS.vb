@@ -28,13 +28,13 @@ Public Class frm_工资条
     '关键列列号
     Dim str头部信息 As String, str底部信息 As String
     Dim str短信网关 As String, str网关账号 As String, str网关密码 As String
-    Dim str收入列 As String, str扣款列 As String, str开始列 As Integer, str结束列 As Integer
+    Dim str收入列 As String, str扣款列 As String, int开始列 As Integer, int结束列 As Integer
     Dim str其他标题 As String, str其他文本信息 As String, str其他附件 As String
     Dim sz收入列() As String, sz扣款列() As String
 
 
     '关键行
-    Dim strKSH As Integer, strXML As Integer, strYFL As Integer
+    Dim int开始行 As Integer, int姓名列 As Integer, int月份列 As Integer
 
     Private bln是否发送附件 As Boolean
 
@@ -71,9 +71,9 @@ Public Class frm_工资条
 
             strDWMC = Split(str系统参数 & "~DWMC^", "~DWMC^")(1)
 
-            strKSH = Val(Split(str系统参数 & "~KSH^", "~KSH^")(1))
-            strXML = Val(Split(str系统参数 & "~XML^", "~XML^")(1))
-            strYFL = Val(Split(str系统参数 & "~YFL^", "~YFL^")(1))
+            int开始行 = Val(Split(str系统参数 & "~KSH^", "~KSH^")(1))
+            int姓名列 = Val(Split(str系统参数 & "~XML^", "~XML^")(1))
+            int月份列 = Val(Split(str系统参数 & "~YFL^", "~YFL^")(1))
 
 
             str头部信息 = Split(str系统参数 & "~TBXX^", "~TBXX^")(1)
@@ -81,8 +81,8 @@ Public Class frm_工资条
             str收入列 = Split(str系统参数 & "~收入列^", "~收入列^")(1)
             str扣款列 = Split(str系统参数 & "~扣款列^", "~扣款列^")(1)
 
-            str开始列 = Val(Split(str系统参数 & "~开始列^", "~开始列^")(1))
-            str结束列 = Val(Split(str系统参数 & "~结束列^", "~结束列^")(1))
+            int开始列 = Val(Split(str系统参数 & "~开始列^", "~开始列^")(1))
+            int结束列 = Val(Split(str系统参数 & "~结束列^", "~结束列^")(1))
 
             str其他标题 = Split(str系统参数 & "~其他标题^", "~其他标题^")(1)
             str其他文本信息 = Split(str系统参数 & "~其他文本信息^", "~其他文本信息^")(1)
@@ -161,11 +161,11 @@ Public Class frm_工资条
 
                 ReDim sz标题数组(Max_Col)
                 For i = 1 To Max_Col
-                    sz标题数组(i - 1) = objExcelApp_Sheet.Cells(strKSH, i).text
+                    sz标题数组(i - 1) = objExcelApp_Sheet.Cells(int开始行, i).text
                 Next
                 str工资日期 = objExcelApp_Sheet.Cells(2, 10).text
                 '<Read Contents Of Worksheets>
-                For j = strKSH + 1 To Max_Row
+                For j = int开始行 + 1 To Max_Row
 
                     If bln发送否 = True Then
                         ProgressBar1.Value = 0
@@ -182,10 +182,10 @@ Public Class frm_工资条
 
                         '查找姓名栏所对应的邮箱地址
                         Dim str邮箱地址 As String
-                        str邮箱地址 = fun查询邮箱地址(objExcelApp_Sheet.Cells(j, strXML).text)
+                        str邮箱地址 = fun查询邮箱地址(objExcelApp_Sheet.Cells(j, int姓名列).text)
 
                         If str邮箱地址 = "" Then
-                            sb联系人查询记录.Append(objExcelApp_Sheet.Cells(j, strXML).text)
+                            sb联系人查询记录.Append(objExcelApp_Sheet.Cells(j, int姓名列).text)
                             sb联系人查询记录.Append("未找到邮箱地址")
                             sb联系人查询记录.Append(Chr(10))
                             sb联系人查询记录.Append(Chr(13))
@@ -292,11 +292,11 @@ Public Class frm_工资条
 
                 ReDim sz标题数组(Max_Col)
                 For i = 1 To Max_Col
-                    sz标题数组(i - 1) = objExcelApp_Sheet.Cells(strKSH, i).text
+                    sz标题数组(i - 1) = objExcelApp_Sheet.Cells(int开始行, i).text
                 Next
                 str工资日期 = objExcelApp_Sheet.Cells(2, 10).text
                 '<Read Contents Of Worksheets>
-                For j = strKSH + 1 To Max_Row
+                For j = int开始行 + 1 To Max_Row
 
                     If bln发送否 = True Then
                         ProgressBar1.Value = 0
@@ -311,10 +311,10 @@ Public Class frm_工资条
                             sz工资条(i) = objExcelApp_Sheet.Cells(j, i).text
                         Next
 
-                        str手机号 = fun查询手机号(objExcelApp_Sheet.Cells(j, strXML).text)
+                        str手机号 = fun查询手机号(objExcelApp_Sheet.Cells(j, int姓名列).text)
 
                         If str手机号 = "" Then
-                            sb联系人手机号.Append(objExcelApp_Sheet.Cells(j, strXML).text)
+                            sb联系人手机号.Append(objExcelApp_Sheet.Cells(j, int姓名列).text)
                             sb联系人手机号.Append("未找到手机号")
                             sb联系人手机号.Append(Chr(10))
                             sb联系人手机号.Append(Chr(13))
@@ -413,12 +413,12 @@ Public Class frm_工资条
         End If
 
         '工资条图片文件名
-        Dim str图片文件 As String, strPicNameY As String, strPicNameK As String  '收入 扣款
+        Dim str附件文件 As String, strPicNameY As String, strPicNameK As String  '收入 扣款
         Dim i As Integer
         Dim ex内容 As Exception
 
 
-        str图片文件 = "工资条.xls"
+        str附件文件 = "工资条.xls"
 
         If bln是否发送附件 = True Then
 
@@ -428,7 +428,7 @@ Public Class frm_工资条
             objExcelApp = New Microsoft.Office.Interop.Excel.ApplicationClass()
 
             Try
-                objExcelApp_WorkBook = objExcelApp.Workbooks.Open(Application.StartupPath & "\" & str图片文件)
+                objExcelApp_WorkBook = objExcelApp.Workbooks.Open(Application.StartupPath & "\" & str附件文件)
                 objExcelApp_Sheet = objExcelApp_WorkBook.Worksheets.Item(1)
 
                 '工资月份
@@ -454,9 +454,9 @@ Public Class frm_工资条
             '随机保存一张工资条到本地
             Randomize()
 
-            str图片文件 = sz工资条(strXML) & "工资条" & Math.Round(Rnd() * 10000, 0) & ".xls"
+            str附件文件 = sz工资条(int姓名列) & "工资条" & Math.Round(Rnd() * 10000, 0) & ".xls"
             Try
-                My.Computer.FileSystem.CopyFile(Application.StartupPath & "\工资条.xls", Application.StartupPath & "\工资条\" & str图片文件)
+                My.Computer.FileSystem.CopyFile(Application.StartupPath & "\工资条.xls", Application.StartupPath & "\工资条\" & str附件文件)
 
             Catch ex As Exception
                 ex内容 = ex
@@ -472,7 +472,7 @@ Public Class frm_工资条
             '收信人
             objMail.To.Add(str邮箱地址)
         Catch ex As Exception
-            sb发送失败记录.Append(sz工资条(strXML))
+            sb发送失败记录.Append(sz工资条(int姓名列))
             sb发送失败记录.Append("邮件地址错误：")
             sb发送失败记录.Append(str邮箱地址)
             sb发送失败记录.Append(ex.Message)
@@ -483,27 +483,27 @@ Public Class frm_工资条
         Try
 
             '标题
-            objMail.Subject = sz工资条(strXML) & "工资条"
+            objMail.Subject = sz工资条(int姓名列) & "工资条"
             Dim strBody As String
             strBody = txt_Body.Text
 
             strBody = Replace(strBody, "@头部信息@", str头部信息)
             strBody = Replace(strBody, "@底部信息@", str底部信息)
-            strBody = Replace(strBody, "@姓名@", sz工资条(strXML))
+            strBody = Replace(strBody, "@姓名@", sz工资条(int姓名列))
             strBody = Replace(strBody, "@月份@", cmb_年.Text & "年" & cmb_月.Text & "月")
             strBody = Replace(strBody, "@发送日期@", Year(Now) & "年" & Month(Now) & "月" & Microsoft.VisualBasic.DateAndTime.Day(Now) & "日")
             strBody = Replace(strBody, "@发送单位@", strDWMC)
 
 
             ''根据需要发送的列，拼接工资条的内容
-            If str结束列 = 0 Then str结束列 = UBound(sz工资条) - 1
-            For i = str开始列 - 1 To str结束列 - 1
+            If int结束列 = 0 Then int结束列 = UBound(sz工资条) - 1
+            For i = int开始列 - 1 To int结束列 - 1
                 If sz标题数组(i) <> "" Then
                     strBody = strBody & "<th scope='col'>" & sz标题数组(i) & "</th>"
                 End If
             Next
             strBody = strBody & "</tr>"
-            For i = str开始列 To str结束列
+            For i = int开始列 To int结束列
                 If sz标题数组(i - 1) <> "" Then
 
                     If sz工资条(i) = "" Then
@@ -601,7 +601,7 @@ Public Class frm_工资条
 
             If bln是否发送附件 = True Then
                 '添加附件
-                objMail.Attachments.Add(New System.Net.Mail.Attachment(Application.StartupPath & "\工资条\" & str图片文件))
+                objMail.Attachments.Add(New System.Net.Mail.Attachment(Application.StartupPath & "\工资条\" & str附件文件))
             End If
 
             '添加注释
@@ -634,7 +634,7 @@ Public Class frm_工资条
         Catch ex As Exception
             strStatus = "失败：" & ex.Message
             sb发送失败记录.Append("失败：")
-            sb发送失败记录.Append(sz工资条(strXML))
+            sb发送失败记录.Append(sz工资条(int姓名列))
             sb发送失败记录.Append(ex.Message)
             sb发送失败记录.Append(Chr(10))
             sb发送失败记录.Append(Chr(13))
@@ -661,7 +661,7 @@ Public Class frm_工资条
 
         If bln是否发送附件 = True Then
             Try
-                If str图片文件 <> "" Then My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\工资条\" & str图片文件)
+                If str附件文件 <> "" Then My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\工资条\" & str附件文件)
             Catch ex As Exception
             End Try
         End If
@@ -672,17 +672,17 @@ Public Class frm_工资条
     Private Sub sub生成发送短信(ByVal sz工资条() As String)
 
         Try
-            str短信文本 = "尊敬的" & sz工资条(strXML) & "您" & cmb_月.Text & "月工资条："
+            str短信文本 = "尊敬的" & sz工资条(int姓名列) & "您" & cmb_月.Text & "月工资条："
             Dim i As Integer
-            If str结束列 = 0 Then str结束列 = UBound(sz标题数组)
+            If int结束列 = 0 Then int结束列 = UBound(sz标题数组)
             If UBound(sz标题数组) > UBound(sz工资条) - 1 Then
-                For i = str开始列 - 1 To str结束列 - 1
+                For i = int开始列 - 1 To int结束列 - 1
                     If sz工资条(i) = "" Then
                         str短信文本 = str短信文本 & sz标题数组(i) & ":" & sz工资条(i + 1)
                     End If
                 Next
             Else
-                For i = str开始列 - 1 To str结束列 - 1
+                For i = int开始列 - 1 To int结束列 - 1
                     If sz工资条(i + 1) <> "" Then
                         str短信文本 = str短信文本 & sz标题数组(i) & ":" & sz工资条(i + 1)
                     End If
