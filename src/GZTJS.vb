@@ -533,8 +533,6 @@ Public Class frm_工资条
                     Randomize()
                     strPicNameY = Year(Now) & Month(Now) & Math.Round(Rnd() * 10000, 0) & ".Png"
                     Dim sz收入金额(sz收入列.Length - 1) As String, sz收入标题(sz收入列.Length - 1) As String
-                    Dim intY As Integer
-                    intY = 0
                     For i = 0 To sz收入列.Length - 1
                         sz收入标题(i) = sz标题数组(sz收入列(i) - 1)
 
@@ -566,8 +564,6 @@ Public Class frm_工资条
                     Randomize()
                     strPicNameK = Year(Now) & Month(Now) & Math.Round(Rnd() * 10000, 0) & ".Png"
                     Dim sz扣款金额(sz扣款列.Length - 1) As String, sz扣款标题(sz扣款列.Length - 1) As String
-                    Dim intK As Integer
-                    intK = 0
                     For i = 0 To sz扣款列.Length - 1
                         sz扣款标题(i) = sz标题数组(sz扣款列(i) - 1)
                         sz扣款金额(i) = sz工资条(sz扣款列(i))
@@ -597,8 +593,6 @@ Public Class frm_工资条
             objMail.IsBodyHtml = True
             objMail.Priority = Net.Mail.MailPriority.High
 
-            objMail.Priority = Net.Mail.MailPriority.High
-
             If bln是否发送附件 = True Then
                 '添加附件
                 objMail.Attachments.Add(New System.Net.Mail.Attachment(Application.StartupPath & "\工资条\" & str附件文件))
@@ -619,9 +613,6 @@ Public Class frm_工资条
             objSmtp.Credentials = New System.Net.NetworkCredential(strSMTPUser, strSMTPPWD)
         End If
 
-        Dim strStatus As String
-        strStatus = ""
-
         Try
             Dim ii As Integer
             For ii = 0 To 100
@@ -629,10 +620,8 @@ Public Class frm_工资条
             Next
             If ex内容 IsNot Nothing Then Throw ex内容
             objSmtp.Send(objMail)
-            strStatus = "发送成功！"
 
         Catch ex As Exception
-            strStatus = "失败：" & ex.Message
             sb发送失败记录.Append("失败：")
             sb发送失败记录.Append(sz工资条(int姓名列))
             sb发送失败记录.Append(ex.Message)
@@ -809,7 +798,6 @@ Public Class frm_工资条
         Dim j As Integer
         ' <Open Excel File Application Object>
         objExcelApp = New Microsoft.Office.Interop.Excel.Application
-        Dim intI As Integer = 0
         With objExcelApp
             Try
                 '<Open Excel File>
@@ -1063,9 +1051,6 @@ Public Class frm_工资条
                 objSmtp.Credentials = New System.Net.NetworkCredential(strSMTPUser, strSMTPPWD)
             End If
 
-            Dim strStatus As String
-            strStatus = ""
-
             Try
                 Dim ii As Integer
                 For ii = 0 To 100
@@ -1073,9 +1058,7 @@ Public Class frm_工资条
                 Next
                 If ex内容 IsNot Nothing Then Throw ex内容
                 objSmtp.Send(objMail)
-                strStatus = "发送成功！"
             Catch ex As Exception
-                strStatus = "失败：" & ex.Message
                 sb发送失败记录.Append("失败：")
                 sb发送失败记录.Append(str名字)
                 sb发送失败记录.Append(ex.Message)
