@@ -415,7 +415,7 @@ Public Class frm_工资条
         '工资条图片文件名
         Dim str附件文件 As String, strPicNameY As String, strPicNameK As String  '收入 扣款
         Dim i As Integer
-        Dim ex内容 As Exception
+        Dim ex内容 As Exception = Nothing
 
 
         str附件文件 = "工资条.xls"
